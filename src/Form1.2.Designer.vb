@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents ファイルToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ファイル選択ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents フォルダ内の画像を選択ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 詳細リストから作成ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents 現在の設定を保存するToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 保存した設定を読み込むToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents 終了ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ヘルプToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ReadmeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ご利用者様向けの説明書ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Button8 As Button
+    Friend WithEvents Button4 As Button
+    Friend WithEvents Button1 As Button
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents optOutput_Resize_Flg2 As RadioButton
+    Friend WithEvents optOutput_Resize_Flg3 As RadioButton
+    Friend WithEvents optOutput_Resize_Flg1 As RadioButton
+    Friend WithEvents optOutput_Resize_Flg0 As RadioButton
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents numOutput_Percent As NumericUpDown
+    Friend WithEvents numHeight As NumericUpDown
+    Friend WithEvents numWidth As NumericUpDown
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents Button3 As Button
+    Friend WithEvents txtSaveFileCName As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents chkMsgbox_Show_Flg As CheckBox
+    Friend WithEvents chkOutput_Image_Format_Flg As CheckBox
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents Label13 As Label
+    Friend WithEvents GroupBox8 As GroupBox
+    Friend WithEvents GroupBox9 As GroupBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents optOutput_Resize_Flg4 As RadioButton
+    Friend WithEvents Button2 As Button
+    Friend WithEvents txtOutput_Path As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents chkOutput_Path_Flg As CheckBox
+End Class
