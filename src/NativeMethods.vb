@@ -1,7 +1,9 @@
 Imports System.Runtime.InteropServices
 
 ''' <summary>
-''' Holds only P/Invoke declarations. CharSet.Auto selects the Unicode (W) entry points on .NET 8.
+''' Holds only P/Invoke declarations. The two INI functions are declared CharSet.Unicode, which is what
+''' CharSet.Auto means on Windows; Mono on Linux would pass Auto strings as UTF-8 copies and drop what
+''' GetPrivateProfileString writes into its buffer.
 ''' nSize and cchBuffer count characters, not bytes. GetShortPathName returns the needed length when
 ''' the StringBuilder is too small and 0 on failure. For the first three declarations, SetLastError
 ''' lets Marshal.GetLastWin32Error report why a call failed.
@@ -21,7 +23,7 @@ Friend NotInheritable Class NativeMethods
     ''' <param name="lpString">キーの値。Null参照ならキーと等号を削除</param>
     ''' <param name="lpFileName">iniファイルの名前</param>
     ''' <returns>成功した時、0以外が返される。失敗した時、0が返される</returns>
-    <DllImport("kernel32.dll", SetLastError:=True, CharSet:=CharSet.Auto)>
+    <DllImport("kernel32.dll", SetLastError:=True, CharSet:=CharSet.Unicode)>
     Friend Shared Function WritePrivateProfileString( _
         ByVal lpAppName As String, _
         ByVal lpKeyName As String, _
@@ -41,7 +43,7 @@ Friend NotInheritable Class NativeMethods
     ''' <param name="nSize">コピーする文字の最大数</param>
     ''' <param name="lpFileName">iniファイルの名前</param>
     ''' <returns>コピーされた文字数</returns>
-    <DllImport("kernel32.dll", SetLastError:=True, CharSet:=CharSet.Auto)> _
+    <DllImport("kernel32.dll", SetLastError:=True, CharSet:=CharSet.Unicode)> _
     Friend Shared Function GetPrivateProfileString( _
         ByVal lpAppName As String, _
         ByVal lpKeyName As String, _

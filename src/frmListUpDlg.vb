@@ -485,6 +485,8 @@ L_END:
             End If
         Catch ex As Exception
         End Try
+        ' Mono does not end ShowDialog for a form closed while disabled.
+        Me.Enabled = True
         Me.Close()
 
     End Sub

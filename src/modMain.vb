@@ -362,9 +362,14 @@ Module modMain
                         End If
                     End If
 
-                    System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(If(Output_Path_Flg = 1, st_Folder, Output_Path)) With {
-                    .UseShellExecute = True
-                    })
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then
+                        ' As in Help_File_txt_Open, Mono on Linux needs xdg-open started itself.
+                        System.Diagnostics.Process.Start("xdg-open", """" & If(Output_Path_Flg = 1, st_Folder, Output_Path) & """")
+                    Else
+                        System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(If(Output_Path_Flg = 1, st_Folder, Output_Path)) With {
+                        .UseShellExecute = True
+                        })
+                    End If
                 End If
             End If
         End If

@@ -24,6 +24,18 @@ Module modWebP
     End Function
     Public Webp_dll_x64_flg As Boolean = False
     ''' <summary>
+    ''' libwebpが64bitのプロセスで読み込めるかを調べて、Webp_dll_x64_flgを設定する
+    ''' </summary>
+    Public Sub Webp_dll_x64_Check()
+        Try
+            ' Data of length 0 is refused by the library without being read; only loading it counts.
+            WebPGetInfo(IntPtr.Zero, 0, 0, 0)
+            Webp_dll_x64_flg = Environment.Is64BitProcess
+        Catch ex As Exception
+            Webp_dll_x64_flg = False
+        End Try
+    End Sub
+    ''' <summary>
     ''' WebPへ変換する（DLLが64bitでないとエラー）
     ''' </summary>
     ''' <param name="source">入力Bitmap</param>
@@ -108,5 +120,40 @@ Module modWebP
         End If
         handle.Free()
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' フォルダ内（Convert_SubDir_WebP_Flg = 1 ならサブフォルダも）の画像を、同じ名前の.webpに変換する
+    ''' </summary>
+    ''' <returns>変換した画像の数</returns>
+    Public Function Folder_Webp_Convert(FolderName As String) As Integer
+        Dim Convert_Count As Integer = 0
+        For Each sFile As String In Directory.GetFiles(FolderName, "*", If(Convert_SubDir_WebP_Flg = 1, SearchOption.AllDirectories, SearchOption.TopDirectoryOnly))
+            Select Case Path.GetExtension(sFile).ToLower
+                Case ".jpg", ".jpeg", ".png", ".gif", ".bmp"
+                    Dim Output_FileName As String = Path.ChangeExtension(sFile, ".webp")
+                    ' An existing .webp is kept unless overwriting is chosen.
+                    If File.Exists(Output_FileName) AndAlso Output_WebP_Overwrite_Flg <> 1 Then Continue For
+                    Dim bmpSource As Bitmap = Nothing
+                    Try
+                        bmpSource = New Bitmap(sFile)
+                        Webp_Convert_Encode(bmpSource, Output_FileName)
+                    Catch ex As Exception
+                        Continue For
+                    Finally
+                        If bmpSource IsNot Nothing Then bmpSource.Dispose()
+                    End Try
+                    Convert_Count += 1
+                    ' The source goes only after its .webp was written.
+                    If Delete_After_WebP_Flg = 1 Then
+                        Try
+                            File.Delete(sFile)
+                        Catch
+                        End Try
+                    End If
+            End Select
+            Application.DoEvents()
+        Next
+        Return Convert_Count
     End Function
 End Module

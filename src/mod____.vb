@@ -113,7 +113,15 @@ Module mod動作補助
     ''' <remarks></remarks>
     Public Sub Rotate_Image(ByRef img As Image)
         ' Rotates in place. The 90 and 270 degree values swap Width and Height.
-        img.RotateFlip(CType(str_Inner_Position, System.Drawing.RotateFlipType))
+        Select Case CType(str_Inner_Position, System.Drawing.RotateFlipType)
+            Case RotateFlipType.RotateNoneFlipX, RotateFlipType.RotateNoneFlipY
+                ' Mono's libgdiplus leaves a 32bpp ARGB picture unflipped by these two, so each is
+                ' made of a quarter turn back and the turn-and-flip one number above it.
+                img.RotateFlip(RotateFlipType.Rotate270FlipNone)
+                img.RotateFlip(CType(str_Inner_Position + 1, System.Drawing.RotateFlipType))
+            Case Else
+                img.RotateFlip(CType(str_Inner_Position, System.Drawing.RotateFlipType))
+        End Select
     End Sub
 
     Public Sub FolderBrowserDialog_Sub()
@@ -148,6 +156,9 @@ Module mod動作補助
             ' .NET 8 defaults this to False, and a non-executable file such as a text file opens
             ' only through the shell.
             app.UseShellExecute = True
+            ' Mono's shell execute on Linux fails before it reaches the desktop's opener, so the file
+            ' is handed to xdg-open itself.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then app = New System.Diagnostics.ProcessStartInfo("xdg-open", """" & Help_File_Path.Replace("\", "/") & """")
             System.Diagnostics.Process.Start(app)
 
         Else
@@ -196,11 +207,11 @@ Module mod動作補助
     End Function
 
     Public Sub Folder_Files_Check(ByVal FolderName As String, ByRef lbl As Label)
-        ' Skips any path containing the Windows folder, the AppData folder, System Volume
-        ' Information or $RECYCLE.BIN, along with the whole subtree. These are case-sensitive
-        ' substring matches.
+        ' Skips any path containing the Windows folder (where the system has one), the AppData
+        ' folder, System Volume Information or $RECYCLE.BIN, along with the whole subtree. These are
+        ' case-sensitive substring matches.
         If FolderName <> "" AndAlso System.IO.Directory.Exists(FolderName) AndAlso Folder_search_Stop_Flg = False AndAlso _
-              FolderName.IndexOf(System.IO.Directory.GetParent(Environment.GetFolderPath(Environment.SpecialFolder.System)).ToString) < 0 AndAlso _
+              (Environment.GetFolderPath(Environment.SpecialFolder.System) = "" OrElse FolderName.IndexOf(System.IO.Directory.GetParent(Environment.GetFolderPath(Environment.SpecialFolder.System)).ToString) < 0) AndAlso _
               FolderName.IndexOf(System.IO.Directory.GetParent(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)).ToString) < 0 AndAlso _
               FolderName.IndexOf("System Volume Information") < 0 AndAlso _
               FolderName.IndexOf("$RECYCLE.BIN") < 0 Then
