@@ -13,7 +13,7 @@ Public Class frmPreview
             Me.Text = Save_FileName_Get("sample.jpg", 1) & Preview_Extension() & "　（" & bmpResult.Width & "×" & bmpResult.Height & "）"
             PictureBox1.Image = bmpResult
         Else
-            Rotate_Image(Model_Image)
+            Rotate_Image(Model_Image, str_Inner_Position)
             Me.Text = "回転プレビュー"
             PictureBox1.Image = Model_Image
         End If

@@ -209,7 +209,7 @@ Module modMain
                                     ' The rotation is done on a copy whose clone replaces the
                                     ' original, and the copy is released by the Using block.
                                     Using bmpRotate As New Bitmap(bmpOriginal)
-                                        bmpRotate.RotateFlip(Out_RotateFlipType)
+                                        Rotate_Image(bmpRotate, Out_RotateFlipType)
                                         bmpOriginal.Dispose()
                                         bmpOriginal = Nothing
                                         bmpOriginal = bmpRotate.Clone
@@ -459,7 +459,7 @@ kijuni_wa_high_desu:
 
             ' Effects run on the resized image, after drawing.
             If str_Inner_Position <> 0 Then
-                Rotate_Image(bmpNewImage)
+                Rotate_Image(bmpNewImage, str_Inner_Position)
             End If
 
             If Negative_Image_Flg = 1 Then

@@ -110,17 +110,18 @@ Module mod動作補助
     ''' 実際にイメージを回転させます
     ''' </summary>
     ''' <param name="img"></param>
+    ''' <param name="Rotate">画像設定の回転（str_Inner_Position）か、EXIFの回転</param>
     ''' <remarks></remarks>
-    Public Sub Rotate_Image(ByRef img As Image)
+    Public Sub Rotate_Image(ByRef img As Image, ByVal Rotate As System.Drawing.RotateFlipType)
         ' Rotates in place. The 90 and 270 degree values swap Width and Height.
-        Select Case CType(str_Inner_Position, System.Drawing.RotateFlipType)
+        Select Case Rotate
             Case RotateFlipType.RotateNoneFlipX, RotateFlipType.RotateNoneFlipY
                 ' Mono's libgdiplus leaves a 32bpp ARGB picture unflipped by these two, so each is
                 ' made of a quarter turn back and the turn-and-flip one number above it.
                 img.RotateFlip(RotateFlipType.Rotate270FlipNone)
-                img.RotateFlip(CType(str_Inner_Position + 1, System.Drawing.RotateFlipType))
+                img.RotateFlip(Rotate + 1)
             Case Else
-                img.RotateFlip(CType(str_Inner_Position, System.Drawing.RotateFlipType))
+                img.RotateFlip(Rotate)
         End Select
     End Sub
 
@@ -209,10 +210,13 @@ Module mod動作補助
     Public Sub Folder_Files_Check(ByVal FolderName As String, ByRef lbl As Label)
         ' Skips any path containing the Windows folder (where the system has one), the AppData
         ' folder, System Volume Information or $RECYCLE.BIN, along with the whole subtree. These are
-        ' case-sensitive substring matches.
+        ' case-sensitive substring matches. Where the application-data folder's parent is the home
+        ' folder (~/.config on Linux), only the application-data folder itself is skipped.
+        Dim AppData_Folder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+        If System.IO.Directory.GetParent(AppData_Folder).ToString <> Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) Then AppData_Folder = System.IO.Directory.GetParent(AppData_Folder).ToString
         If FolderName <> "" AndAlso System.IO.Directory.Exists(FolderName) AndAlso Folder_search_Stop_Flg = False AndAlso _
               (Environment.GetFolderPath(Environment.SpecialFolder.System) = "" OrElse FolderName.IndexOf(System.IO.Directory.GetParent(Environment.GetFolderPath(Environment.SpecialFolder.System)).ToString) < 0) AndAlso _
-              FolderName.IndexOf(System.IO.Directory.GetParent(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)).ToString) < 0 AndAlso _
+              FolderName.IndexOf(AppData_Folder) < 0 AndAlso _
               FolderName.IndexOf("System Volume Information") < 0 AndAlso _
               FolderName.IndexOf("$RECYCLE.BIN") < 0 Then
             Dim FolderInfo As New System.IO.DirectoryInfo(FolderName)

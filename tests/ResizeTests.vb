@@ -46,27 +46,40 @@ Public Class ResizeTests
 
     <Fact>
     Public Sub The_exif_orientation_and_the_negative_are_applied()
-        Dim src As String = Make_Picture(New_Folder("in"), "a.jpg", 200, 100), out As String = New_Folder("out")
-        ' An APP1 Exif block right after the JPEG start: little-endian TIFF header, one IFD entry,
-        ' orientation (0x0112) = 6, a quarter turn to the right.
-        Dim exif() As Byte = {&HFF, &HE1, 0, 34, &H45, &H78, &H69, &H66, 0, 0,
-                              &H49, &H49, &H2A, 0, 8, 0, 0, 0,
-                              1, 0, &H12, 1, 3, 0, 1, 0, 0, 0, 6, 0, 0, 0,
-                              0, 0, 0, 0}
-        Dim jpeg As New List(Of Byte)(File.ReadAllBytes(src))
-        jpeg.InsertRange(2, exif)
-        File.WriteAllBytes(src, jpeg.ToArray)
+        Dim src As String = Path.Combine(New_Folder("in"), "a.jpg"), out As String = New_Folder("out")
         Default_Settings(out)
         Negative_Image_Flg = 1
+        Output_Overwrite_Flg = 1
+        ' Orientation 6 is a quarter turn to the right, 2 a mirror left-right and 4 top-bottom. Each
+        ' case gives the result's size, a point in the turned white corner mark (negated to black)
+        ' and one in the rest of the red top half (negated to cyan).
+        For Each c In {(6, New Size(100, 200), New Point(80, 40), New Point(75, 140)),
+                       (2, New Size(100, 50), New Point(80, 10), New Point(30, 12)),
+                       (4, New Size(100, 50), New Point(20, 40), New Point(70, 37))}
+            Dim jpeg As New List(Of Byte)
+            Using bmp As New Bitmap(200, 100), gr As Graphics = Graphics.FromImage(bmp), ms As New MemoryStream
+                gr.Clear(Color.Red)
+                gr.FillRectangle(Brushes.Blue, 0, 50, 200, 50)
+                gr.FillRectangle(Brushes.White, 0, 0, 80, 40)
+                bmp.Save(ms, Imaging.ImageFormat.Jpeg)
+                jpeg.AddRange(ms.ToArray)
+            End Using
+            ' An APP1 Exif block right after the JPEG start: little-endian TIFF header and one IFD
+            ' entry, orientation (0x0112).
+            jpeg.InsertRange(2, {&HFF, &HE1, 0, 34, &H45, &H78, &H69, &H66, 0, 0,
+                                 &H49, &H49, &H2A, 0, 8, 0, 0, 0,
+                                 1, 0, &H12, 1, 3, 0, 1, 0, 0, 0, CByte(c.Item1), 0, 0, 0,
+                                 0, 0, 0, 0})
+            File.WriteAllBytes(src, jpeg.ToArray)
 
-        File_Resize_Check_and_Start({src})
+            File_Resize_Check_and_Start({src})
 
-        Using result As New Bitmap(Path.Combine(out, "a_convert.jpg"))
-            Assert.Equal(New Size(100, 200), result.Size)
-            ' The red top half is turned to the right side and negated to cyan; the left is yellow.
-            Dim right As Color = result.GetPixel(75, 100), left As Color = result.GetPixel(25, 100)
-            Assert.True(right.R < 60 AndAlso right.G > 200 AndAlso right.B > 200, right.ToString)
-            Assert.True(left.R > 200 AndAlso left.G > 200 AndAlso left.B < 60, left.ToString)
-        End Using
+            Using result As New Bitmap(Path.Combine(out, "a_convert.jpg"))
+                Assert.Equal(c.Item2, result.Size)
+                Dim mark As Color = result.GetPixel(c.Item3.X, c.Item3.Y), red As Color = result.GetPixel(c.Item4.X, c.Item4.Y)
+                Assert.True(mark.R < 60 AndAlso mark.G < 60 AndAlso mark.B < 60, c.Item1 & " " & mark.ToString)
+                Assert.True(red.R < 60 AndAlso red.G > 200 AndAlso red.B > 200, c.Item1 & " " & red.ToString)
+            End Using
+        Next
     End Sub
 End Class
