@@ -2,8 +2,8 @@ Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Holds only P/Invoke declarations. The two INI functions are declared CharSet.Unicode, which is what
-''' CharSet.Auto means on Windows; Mono on Linux would pass Auto strings as UTF-8 copies and drop what
-''' GetPrivateProfileString writes into its buffer.
+''' CharSet.Auto means on Windows; Mono on Linux would pass Auto strings and buffers as UTF-8, not the
+''' UTF-16 that the INI functions read and write.
 ''' nSize and cchBuffer count characters, not bytes. GetShortPathName returns the needed length when
 ''' the StringBuilder is too small and 0 on failure. For the first three declarations, SetLastError
 ''' lets Marshal.GetLastWin32Error report why a call failed.
@@ -48,7 +48,7 @@ Friend NotInheritable Class NativeMethods
         ByVal lpAppName As String, _
         ByVal lpKeyName As String, _
         ByVal lpDefault As String, _
-        ByVal lpReturnedString As String, _
+        ByVal lpReturnedString As System.Text.StringBuilder, _
         ByVal nSize As Integer, _
         ByVal lpFileName As String) As Integer
     End Function

@@ -267,6 +267,8 @@ L_END:
                 Me.Enabled = False
                 Application.DoEvents()
                 Try
+                    ' The previous file's preview is released first.
+                    If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
 
                     If ListBox1.SelectedItem.ToString.ToLower.EndsWith(".webp") Then
                         'WebP変換 基本コード
@@ -274,7 +276,7 @@ L_END:
 
                     Else
                         ' Image.FromFile keeps the file open until the image is disposed.
-                        ' List_Label and FormClosing dispose it.
+                        ' The next preview, List_Label and FormClosing dispose it.
                         PictureBox1.Image = Image.FromFile(CStr(ListBox1.SelectedItem))
                     End If
                 Catch ex As Exception

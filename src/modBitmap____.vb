@@ -57,7 +57,7 @@ Module modBitmap直接作成
 
             Dim v_3times As Integer = bm.Width * 3 '３倍した値を一時的に記憶
             '### 3倍の横幅で不足があれば4の倍数にするために補填 and 縦×横幅.Height掛けて、画像1枚を形成する全てのデータ
-            Dim img_data_size As Integer = ((v_3times + 3) \ 4 * 4) * bm.Height
+            Dim img_data_size As Integer = ((v_3times + 3) \ 4) * 4 * bm.Height
             ' 54 is the 14-byte file header plus the 40-byte info header, the same offset written
             ' from bmp_2nd_obj.
             Dim bmpdatasize As Integer = img_data_size + (4 * 13 + 2)
@@ -162,7 +162,7 @@ Module modBitmap直接作成
             Error_Number = 1
 
 Stream_Close:
-            s.Close()
+            s?.Close()
             s = Nothing
 
             FileData.Clear()
@@ -170,6 +170,7 @@ Stream_Close:
             byteData.Clear()
             byteData = Nothing
 
+            bm.UnlockBits(bd)
             bd = Nothing
             ary = Nothing
 

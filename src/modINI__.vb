@@ -89,15 +89,15 @@ Module modINI関係
 			End If
 
 			Dim rnd As New Random()
-			Dim p_Length As String = "".PadRight(max_ini_length + rnd.Next(50))
+			Dim p_Length As New System.Text.StringBuilder(max_ini_length + rnd.Next(50))
 			rnd = Nothing
 
-			Call NativeMethods.GetPrivateProfileString(ApName, KeyName, Defaults, p_Length, p_Length.Length, Filename)
+			Call NativeMethods.GetPrivateProfileString(ApName, KeyName, Defaults, p_Length, p_Length.Capacity, Filename)
 
-			' The value ends at the first null character. Index 0 means an empty value, which also
-			' returns Defaults, as does a buffer with no null.
-			If p_Length.IndexOf(Convert.ToChar(0)) > 0 Then
-				Return p_Length.Substring(0, p_Length.IndexOf(Convert.ToChar(0)))
+			' The buffer is copied back up to the first null character. An empty value also returns
+			' Defaults.
+			If p_Length.Length > 0 Then
+				Return p_Length.ToString
 			End If
 		Catch ex As Exception
 
@@ -109,11 +109,13 @@ Module modINI関係
 	' iniファイルへの保存・読み込み
 	Sub INI_Save_Load(ByVal Save_Flg As Boolean)
 
-		' Any runtime error jumps to L2. While loading, this includes non-numeric text, or a value
-		' over 255 for a Byte setting.
+		' A runtime error while loading jumps to L2. This includes non-numeric text, or a value over
+		' 255 for a Byte setting.
 		On Error GoTo L2
 
 		If Save_Flg Then
+			' A failed save reaches the caller and leaves the settings in memory as they are.
+			On Error GoTo 0
 L0:
 
 			PutIni("ID", "Soft_Name", ini_FileName2, ini_FileName)

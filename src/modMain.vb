@@ -86,6 +86,7 @@ Module modMain
         End With
 
         Dim st_counter As Integer = 1
+        Dim Save_Failed_Count As Integer = 0
         For Each sFile As String In Resize_Image_FilePath_List
             Dim bmpOriginal As Bitmap = Nothing
             Dim flg_Success As Boolean = False
@@ -94,7 +95,9 @@ Module modMain
                     If sFile.ToLower.EndsWith(".webp") Then
                         bmpOriginal = Webp_Convert_Decode(Nothing, stFile)
                     Else
-                        bmpOriginal = New Bitmap(CType(stFile, Stream))
+                        ' A bitmap reads its stream as long as it lives, so it gets a copy of the file
+                        ' in memory that stays open after stFile is closed.
+                        bmpOriginal = New Bitmap(New MemoryStream(File.ReadAllBytes(sFile)))
                     End If
                     'Exif情報から回転情報を取得して回転する（JPEGのコメント情報後なら）
                     Try
@@ -105,8 +108,8 @@ Module modMain
                             Dim bExif(1000) As Byte
                             Dim Img_Exif_Result As Short = 0
                             Dim Out_RotateFlipType As System.Drawing.RotateFlipType = RotateFlipType.RotateNoneFlipNone    'RotatenoneFlipnone 
-                            ' Decoding moved the stream position, so it is rewound before the
-                            ' header bytes are read.
+                            ' Decoding a WebP moved the stream position, so it is rewound before
+                            ' the header bytes are read.
                             stFile.Seek(0, SeekOrigin.Begin)
                             stFile.Read(bExif, 0, bExif.Length)
                             stFile.Close()
@@ -300,7 +303,7 @@ Module modMain
                     ' the original is not deleted.
                     flg_Success = True
                 Catch
-
+                    Save_Failed_Count += 1
                 End Try
 
                 If bmpOriginal IsNot Nothing Then bmpOriginal.Dispose()
@@ -317,15 +320,14 @@ Module modMain
                     End Try
                 End If
 
+                st_counter += 1
                 ' Cancellation is seen only between files; the current file has already been saved
                 ' and possibly deleted.
                 If Output_Image_Make_Cancel_Flg Then Exit For
 
-                st_counter += 1
                 Try
                     With frm処理進行表示.ProgressBar1
-                        ' Clamped because st_counter runs one past the last file.
-                        .Value = If(st_counter < .Maximum, st_counter, .Maximum)
+                        .Value = st_counter - 1
                         frm処理進行表示.Label1.Text = "処理ページ数：" & .Value.ToString & "／" & .Maximum.ToString
                     End With
                 Catch ex As Exception
@@ -347,8 +349,9 @@ Module modMain
             Form1.TopMost = True
             NativeMethods.SetForegroundWindow(Form1.Handle)
             Form1.TopMost = False
-            ' st_counter starts at 1, so st_counter - 1 is the number of files counted.
-            If MessageBox.Show(Form1, st_counter - 1 & "個の画像のリサイズが終了しました。" &
+            ' st_counter starts at 1, so st_counter - 1 is the number of files counted; those whose
+            ' save failed are taken off.
+            If MessageBox.Show(Form1, st_counter - 1 - Save_Failed_Count & "個の画像のリサイズが終了しました。" &
                 If(Output_Path_Flg = 0, Environment.NewLine & Output_Path & Environment.NewLine & "に、出力しました。", "") &
                 Environment.NewLine & "出力先のフォルダを開きますか？", "処理終了",
                 MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
@@ -380,7 +383,7 @@ Module modMain
         Moving_Flg = False
         ' -1 means nothing was processed (empty input, missing folder, no usable file or a
         ' declined start), and -99 means a batch was already running.
-        Return st_counter - 1
+        Return st_counter - 1 - Save_Failed_Count
     End Function
     ''' <summary>
     ''' 画像のリサイズを行う
@@ -445,7 +448,10 @@ kijuni_wa_high_desu:
             End If
             ' The canvas starts as the base resource stretched to the target size, and the picture
             ' is then drawn over it.
-            Dim bmpNewImage As New Bitmap(My.Resources.下地データ_透過_, Out_Wid, Out_Hei)
+            ' Each read of the resource gives a new bitmap, which is released once copied.
+            Dim bmpBase As Bitmap = My.Resources.下地データ_透過_
+            Dim bmpNewImage As New Bitmap(bmpBase, Out_Wid, Out_Hei)
+            bmpBase.Dispose()
             Using grRewrite As Graphics = Graphics.FromImage(bmpNewImage)
 
                 '画像品質の設定をする

@@ -52,6 +52,7 @@ Module modWebP
         '出力された画像データのバイト数が返る
         'フォーマットは、BGRA ですね。WEBPへの変換でフォーマットが適合しないとエラーになる。
         Dim outputSize As Integer = WebPEncodeBGRA(info.Scan0, source.Width, source.Height, info.Stride, 80.0F, output)
+        source.UnlockBits(info)
 
         Dim data(outputSize - 1) As Byte
         ' The encoder allocates the output buffer itself, so it is copied into managed memory
@@ -103,8 +104,15 @@ Module modWebP
             Dim bufferSize As Integer = data.Stride * height
             '出力するバッファを確保する
             Dim output = Runtime.InteropServices.Marshal.AllocHGlobal(bufferSize)
-            '戻り値は使用しないが、必要。複数同時実行しない仕様だが、引数で渡しているが元のポインタを返す仕様・だが万が一構造が変わっていた場合の対応とおもわれる。  
-            output = WebPDecodeBGRInto(p, length, output, bufferSize, data.Stride)
+            ' The buffer passed in comes back, or a null pointer when the picture data is corrupt;
+            ' then everything is released and Nothing returned, as for an unreadable header.
+            If WebPDecodeBGRInto(p, length, output, bufferSize, data.Stride) = IntPtr.Zero Then
+                bitmap.UnlockBits(data)
+                bitmap.Dispose()
+                Runtime.InteropServices.Marshal.FreeHGlobal(output)
+                handle.Free()
+                Return Nothing
+            End If
             ' The decoded pixels pass through the unmanaged buffer and a managed array before
             ' reaching the bitmap, and the buffer is released afterwards.
             Dim xTemporary_Array(bufferSize - 1) As Byte

@@ -220,9 +220,10 @@ Module mod動作補助
               FolderName.IndexOf("System Volume Information") < 0 AndAlso _
               FolderName.IndexOf("$RECYCLE.BIN") < 0 Then
             Dim FolderInfo As New System.IO.DirectoryInfo(FolderName)
-            ' Hidden or system folders are skipped together with everything under them.
-            If CBool(FolderInfo.Attributes And FileAttributes.System) = True OrElse _
-                      CBool(FolderInfo.Attributes And FileAttributes.Hidden) = True Then
+            ' Hidden or system folders are skipped together with everything under them. A drive root
+            ' reports both and is searched.
+            If FolderInfo.Parent IsNot Nothing AndAlso (CBool(FolderInfo.Attributes And FileAttributes.System) = True OrElse _
+                      CBool(FolderInfo.Attributes And FileAttributes.Hidden) = True) Then
                 FolderInfo = Nothing
                 Exit Sub
             End If

@@ -35,6 +35,23 @@ Public Class ListUpTests
     End Sub
 
     <Fact>
+    Public Sub Choosing_another_file_releases_the_preview_before()
+        Dim src As String = New_Folder("in")
+        Dim dlg As New frmListUpDlg
+        dlg.Show()
+        dlg.ListBox1.Items.Clear()
+        dlg.ListBox1.Items.AddRange({Make_Picture(src, "a.png", 10, 10), Make_Picture(src, "b.png", 20, 10)})
+        dlg.ListBox1.SelectedIndex = 0
+        Dim first As Image = dlg.PictureBox1.Image
+        dlg.ListBox1.ClearSelected()
+        dlg.ListBox1.SelectedIndex = 1
+
+        Assert.Equal(20, dlg.PictureBox1.Image.Width)
+        Assert.Throws(Of ArgumentException)(Function() first.Width)
+        dlg.Close()
+    End Sub
+
+    <Fact>
     Public Sub Cancel_leaves_no_list_and_keeps_the_saved_one()
         Dim src As String = New_Folder("in")
         Dim a As String = Make_Picture(src, "a.png", 10, 10)

@@ -18,14 +18,19 @@ Public Class ResizeTests
     <Fact>
     Public Sub Resizes_each_picture_into_the_output_folder()
         Dim src As String = New_Folder("in"), out As String = New_Folder("out")
-        Dim files() As String = {Make_Picture(src, "a.png", 200, 100), Make_Picture(src, "b.jpg", 300, 600)}
+        Dim files() As String = {Make_Picture(src, "a.png", 200, 100), Make_Picture(src, "b.jpg", 300, 600), Make_Picture(src, "c.bmp", 200, 100)}
         Default_Settings(out)
+        Direct_Bitmpa_File_Create_Flg = 1
 
-        Assert.Equal(2, File_Resize_Check_and_Start(files))
+        Assert.Equal(3, File_Resize_Check_and_Start(files))
 
-        Assert.Equal({"a_convert.png", "b_convert.jpg"}, File_Names(out))
+        Assert.Equal({"a_convert.png", "b_convert.jpg", "c_convert.bmp"}, File_Names(out))
         Assert.Equal(New Size(100, 50), Picture_Size(Path.Combine(out, "a_convert.png")))
         Assert.Equal(New Size(100, 200), Picture_Size(Path.Combine(out, "b_convert.jpg")))
+        Assert.Equal(New Size(100, 50), Picture_Size(Path.Combine(out, "c_convert.bmp")))
+        ' The BMP header's file size is the file's length.
+        Dim bmp() As Byte = IO.File.ReadAllBytes(Path.Combine(out, "c_convert.bmp"))
+        Assert.Equal(bmp.Length, BitConverter.ToInt32(bmp, 2))
     End Sub
 
     <Fact>

@@ -8,11 +8,18 @@ Public Class WebPTests
         Dim file As String = Path.Combine(New_Folder("webp"), "a.webp")
         Using bmp As New Bitmap(123, 45)
             Webp_Convert_Encode(bmp, file)
+            ' The encoder gives the picture back unlocked.
+            bmp.UnlockBits(bmp.LockBits(New Rectangle(0, 0, 123, 45), Imaging.ImageLockMode.ReadOnly, bmp.PixelFormat))
         End Using
 
         Using result As Bitmap = Webp_Convert_Decode(file, Nothing)
             Assert.Equal(New Size(123, 45), result.Size)
         End Using
+
+        ' Whole headers with the picture data cut short decode to nothing.
+        Dim cut As String = Path.Combine(Path.GetDirectoryName(file), "cut.webp")
+        IO.File.WriteAllBytes(cut, IO.File.ReadAllBytes(file).Take(60).ToArray)
+        Assert.Null(Webp_Convert_Decode(cut, Nothing))
     End Sub
 
     <Fact>
