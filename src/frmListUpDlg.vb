@@ -31,13 +31,13 @@ Public Class frmListUpDlg
     ''' </summary>
     Private Const item_stop_str As String = "***"
 
-    Private Sub Form1_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmListUpDlg_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The form is disposed on close, so this instance cannot be shown again.
         Me.DestroyHandle()
         Dispose()
     End Sub
 
-    Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmListUpDlg_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Disposing the timer stops a pending drop scan from running after the form closes.
         If D_D_Timer IsNot Nothing Then
@@ -62,7 +62,7 @@ Public Class frmListUpDlg
 
     End Sub
     Private D_D_GetString() As String
-    Private Sub Form1_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+    Private Sub frmListUpDlg_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         Try
             If File_Folder_Files_Ary IsNot Nothing Then
                 File_Folder_Files_Ary.Clear()
@@ -172,7 +172,7 @@ Public Class frmListUpDlg
         ' drop.
         btnFolder_search_Stop_Flg.Enabled = True
     End Sub
-    Private Sub Form1_DragEnter(ByVal sender As System.Object, _
+    Private Sub frmListUpDlg_DragEnter(ByVal sender As System.Object, _
             ByVal e As System.Windows.Forms.DragEventArgs) _
             Handles MyBase.DragEnter
         'ファイルがドラッグされている場合、カーソルを変更する*************
@@ -187,7 +187,7 @@ L_END:
         e.Effect = DragDropEffects.None
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmListUpDlg_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim u As Integer
         Try
             Me.Text = System.Windows.Forms.Application.ProductName & " " & "リストアップ画面"
@@ -290,10 +290,7 @@ L_END:
     End Sub
 
 
-    ''' <summary>
-    ''' This handles Button1, the file picker, despite its name.
-    ''' </summary>
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
 
         Using MyDialog As New OpenFileDialog()
             With MyDialog
@@ -390,7 +387,7 @@ L_END:
     End Sub
 
 
-    Private Sub Button2_Click_1(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         Using MyDialog2 As New FolderBrowserDialog()
             MyDialog2.Description = "リサイズする画像があるフォルダを指定してください。"
             If System.IO.Directory.Exists(Last_Input_Path) Then
@@ -453,7 +450,7 @@ L_END:
         List_Label(False)
     End Sub
 
-    Private Sub Button3_Click_1(sender As System.Object, e As System.EventArgs) Handles Button3.Click, ＯＫToolStripMenuItem.Click
+    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click, ＯＫToolStripMenuItem.Click
 
         If Resize_Image_FilePath_List IsNot Nothing Then
             Resize_Image_FilePath_List.Clear()
