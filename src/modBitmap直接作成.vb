@@ -7,10 +7,10 @@ Module modBitmap直接作成
     ''' trailing fields, pixel offset 54, info header size 40, and 1 plane with 24 bits per pixel.
     ''' </summary>
     Private ReadOnly bmp_header_start() As Byte = {&H42, &H4D}
-    Private ReadOnly bmp_1st_obj(3) As Byte
-    Private ReadOnly bmp_2nd_obj() As Byte = {&H36, 0, 0, 0}
-    Private ReadOnly bmp_3rd_obj() As Byte = {&H28, 0, 0, 0}
-    Private ReadOnly bmp_4th_obj() As Byte = {1, 0, &H18, 0}
+    Private ReadOnly bmp_zero_4bytes(3) As Byte
+    Private ReadOnly bmp_pixel_offset() As Byte = {&H36, 0, 0, 0}
+    Private ReadOnly bmp_info_header_size() As Byte = {&H28, 0, 0, 0}
+    Private ReadOnly bmp_planes_bit_count() As Byte = {1, 0, &H18, 0}
 
     ''' <summary>
     ''' Writes bm as a bottom-up 24-bit BMP. It takes ownership of bm: the bitmap is always disposed
@@ -26,14 +26,14 @@ Module modBitmap直接作成
 
         Try
             'PixelFormat.Format24bppRgb
-            Dim Byte_Angle As Integer = 3
-            ' Byte_Angle is the step per pixel in the locked data. In 32-bit formats the fourth
-            ' byte is skipped. Any other format is converted to 24 bits first.
+            Dim Bytes_Per_Pixel As Integer = 3
+            ' In 32-bit formats the fourth byte of each pixel in the locked data is skipped.
+            ' Any other format is converted to 24 bits first.
             Select Case bm.PixelFormat
-                Case PixelFormat.Format24bppRgb '137224
-                    Byte_Angle = 3
-                Case PixelFormat.Format32bppArgb, PixelFormat.Format32bppRgb '2498570 ,139273
-                    Byte_Angle = 4
+                Case PixelFormat.Format24bppRgb
+                    Bytes_Per_Pixel = 3
+                Case PixelFormat.Format32bppArgb, PixelFormat.Format32bppRgb
+                    Bytes_Per_Pixel = 4
                 Case Else
                     Using b = New Bitmap(bm)
                         bm?.Dispose() : bm = Nothing
@@ -50,16 +50,16 @@ Module modBitmap直接作成
 
             Dim bd As BitmapData = bm.LockBits(New Rectangle(0, 0, bm.Width, bm.Height), ImageLockMode.ReadWrite, bm.PixelFormat)
 
-            Dim Bitmap_Iryouisiki As IntPtr = bd.Scan0
+            Dim Bitmap_Scan0 As IntPtr = bd.Scan0
             Dim ary(bd.Stride * bm.Height - 1) As Byte
-            Marshal.Copy(Bitmap_Iryouisiki, ary, 0, ary.Length)
+            Marshal.Copy(Bitmap_Scan0, ary, 0, ary.Length)
 
 
             Dim v_3times As Integer = bm.Width * 3 '３倍した値を一時的に記憶
             '### 3倍の横幅で不足があれば4の倍数にするために補填 and 縦×横幅.Height掛けて、画像1枚を形成する全てのデータ
             Dim img_data_size As Integer = ((v_3times + 3) \ 4) * 4 * bm.Height
             ' 54 is the 14-byte file header plus the 40-byte info header, the same offset written
-            ' from bmp_2nd_obj.
+            ' from bmp_pixel_offset.
             Dim bmpdatasize As Integer = img_data_size + (4 * 13 + 2)
             Dim FileData As New List(Of Byte)
             Dim byteData As New List(Of Byte)
@@ -81,9 +81,9 @@ Module modBitmap直接作成
                 Next
             End If
             FileData.AddRange(byteData) : byteData.Clear()
-            FileData.AddRange(bmp_1st_obj)
-            FileData.AddRange(bmp_2nd_obj)
-            FileData.AddRange(bmp_3rd_obj)
+            FileData.AddRange(bmp_zero_4bytes)
+            FileData.AddRange(bmp_pixel_offset)
+            FileData.AddRange(bmp_info_header_size)
             byteData.AddRange(BitConverter.GetBytes(bm.Width))
             If byteData.Count < 4 Then
                 For p = byteData.Count + 1 To 4
@@ -98,8 +98,8 @@ Module modBitmap直接作成
                 Next
             End If
             FileData.AddRange(byteData) : byteData.Clear()
-            FileData.AddRange(bmp_4th_obj)
-            FileData.AddRange(bmp_1st_obj)
+            FileData.AddRange(bmp_planes_bit_count)
+            FileData.AddRange(bmp_zero_4bytes)
             byteData.AddRange(BitConverter.GetBytes(img_data_size))
             If byteData.Count < 4 Then
                 For p = byteData.Count + 1 To 4
@@ -108,7 +108,7 @@ Module modBitmap直接作成
             End If
             FileData.AddRange(byteData) : byteData.Clear()
             For p = 1 To 4
-                FileData.AddRange(bmp_1st_obj)
+                FileData.AddRange(bmp_zero_4bytes)
             Next
 
             Try
@@ -124,12 +124,12 @@ Module modBitmap直接作成
             For iy = bm.Height - 1 To 0 Step -1
                 '↑逆順指定 bm.Height のY値から0までループしカウントダウン
                 For inx = 0 To bm.Width - 1
-                    ' Rows are located by Stride rather than Width times Byte_Angle. Bytes sit in
+                    ' Rows are located by Stride rather than Width times Bytes_Per_Pixel. Bytes sit in
                     ' memory as blue, green, red, the same order BMP uses.
-                    Dim Base_Angle As Long = iy * bd.Stride + inx * Byte_Angle
-                    FileData.Add(ary(Base_Angle)) '青
-                    FileData.Add(ary(Base_Angle + 1)) '緑
-                    FileData.Add(ary(Base_Angle + 2)) '赤
+                    Dim Pixel_Index As Long = iy * bd.Stride + inx * Bytes_Per_Pixel
+                    FileData.Add(ary(Pixel_Index)) '青
+                    FileData.Add(ary(Pixel_Index + 1)) '緑
+                    FileData.Add(ary(Pixel_Index + 2)) '赤
                 Next
 
                 'bmp形式で出力する際
@@ -174,7 +174,7 @@ Stream_Close:
             bd = Nothing
             ary = Nothing
 
-            Bitmap_Iryouisiki = Nothing
+            Bitmap_Scan0 = Nothing
 
         Catch ex As Exception
             Return -99
