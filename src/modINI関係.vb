@@ -89,15 +89,15 @@ Module modINI関係
 			End If
 
 			Dim rnd As New Random()
-			Dim p_Length As New System.Text.StringBuilder(max_ini_length + rnd.Next(50))
+			Dim Returned_String As New System.Text.StringBuilder(max_ini_length + rnd.Next(50))
 			rnd = Nothing
 
-			Call NativeMethods.GetPrivateProfileString(ApName, KeyName, Defaults, p_Length, p_Length.Capacity, Filename)
+			Call NativeMethods.GetPrivateProfileString(ApName, KeyName, Defaults, Returned_String, Returned_String.Capacity, Filename)
 
 			' The buffer is copied back up to the first null character. An empty value also returns
 			' Defaults.
-			If p_Length.Length > 0 Then
-				Return p_Length.ToString
+			If Returned_String.Length > 0 Then
+				Return Returned_String.ToString
 			End If
 		Catch ex As Exception
 

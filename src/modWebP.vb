@@ -15,12 +15,12 @@ Module modWebP
     End Function
 
     <System.Runtime.InteropServices.DllImportAttribute("libwebp.dll", EntryPoint:="WebPDecodeBGRInto", CallingConvention:=Runtime.InteropServices.CallingConvention.Cdecl)>
-    Private Function WebPDecodeBGRInto(rgba As IntPtr, dataSize As Integer, outputBuffer As IntPtr, outputBufferSize As Integer, Stride As Integer) As IntPtr
+    Private Function WebPDecodeBGRInto(data As IntPtr, dataSize As Integer, outputBuffer As IntPtr, outputBufferSize As Integer, Stride As Integer) As IntPtr
 
     End Function
 
     <System.Runtime.InteropServices.DllImportAttribute("libwebp.dll", EntryPoint:="WebPGetInfo", CallingConvention:=Runtime.InteropServices.CallingConvention.Cdecl)>
-    Private Function WebPGetInfo(rgba As IntPtr, dataSize As Integer, ByRef width As Integer, ByRef height As Integer) As Integer
+    Private Function WebPGetInfo(data As IntPtr, dataSize As Integer, ByRef width As Integer, ByRef height As Integer) As Integer
     End Function
     Public Webp_dll_x64_flg As Boolean = False
     ''' <summary>
@@ -90,7 +90,7 @@ Module modWebP
         ' is freed on both return paths.
         Dim handle = System.Runtime.InteropServices.GCHandle.Alloc(byWeBP, System.Runtime.InteropServices.GCHandleType.Pinned)
         Dim p = handle.AddrOfPinnedObject()
-        Dim length = CType(byWeBP.Length, UInteger)
+        Dim length = byWeBP.Length
         Dim width As Integer, height As Integer
         '幅と高さを返す
         Dim success = WebPGetInfo(p, length, width, height)
